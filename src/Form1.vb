@@ -28,7 +28,7 @@ Public Class Form1
 
     ' --- For printing
     Dim headerFont As New Font("MS UI Gothic", 8)
-    Dim currentPageNumber As Integer
+    Dim currentPageNumber As Integer = 1
 
     '--- For find/replace
     Public StrFind As String = ""
@@ -479,8 +479,8 @@ Public Class Form1
         If Me.FileName = Me.newFileName Then
             ' 新規作成の場合
             FileName = "memo-" & Date.Now.ToString("yyyyMMdd-HHmmss") & ".txt"
-            ' Marks that the timestamp name was only a suggestion, so a cancelled dialog can put
-            ' the placeholder back below.
+            ' Marks that the timestamp name was only a suggestion, so a cancelled dialog or a
+            ' refused overwrite can put the placeholder back below.
             fileIsNew = True
         End If
         SaveFileDialog1.FileName = FileName
@@ -493,6 +493,7 @@ Public Class Form1
                 result = MessageBox.Show("同じ名前のファイルがあります。上書きしますか?", _
                          "ファイルの新規作成", MessageBoxButtons.YesNo)
                 If result <> DialogResult.Yes Then
+                    If fileIsNew Then FileName = Me.newFileName
                     Return
                 End If
             End If
@@ -659,9 +660,9 @@ Public Class Form1
         Else
             e.HasMorePages = False
             ' Resetting here on the last page lets the next preview or print start again from the
-            ' first character and page 0.
+            ' first character and page 1.
             charsToPrint = 0
-            Me.currentPageNumber = 0
+            Me.currentPageNumber = 1
         End If
     End Sub
 
@@ -802,7 +803,7 @@ Public Class Form1
 
         ' Dispatch uses the Tag strings set in the designer. A button whose Tag matches none of
         ' these does nothing.
-        Dim itemName As String = e.ClickedItem.Tag.ToString
+        Dim itemName As String = CStr(e.ClickedItem.Tag)
 
         If itemName = "FileNew" Then
             FileNew()

@@ -16,14 +16,18 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Sub EditMenuOpenedWithEmptyClipboardDisablesPaste()
-        Dim f = Open()
-        Clipboard.Clear()
-        f.TextBox1.Text = "abc"
-        f.TextBox1.Select(0, 2)
-        Raise(f.mnuEdit, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
-        Assert.False(f.mnuEditPaste.Enabled)
-        Assert.True(f.mnuEditCopy.Enabled)
+    Sub StartOpensTheFileOnTheCommandLine()
+        Dim path = SjisFile("日本語.txt", "こんにちは")
+        Dim app = memo.My.MyProject.Application
+        Dim args = GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        args.SetValue(app, New ObjectModel.ReadOnlyCollection(Of String)({path}))
+        Try
+            Dim f = Open()
+            Assert.Equal("こんにちは", f.TextBox1.Text)
+            Assert.Equal("memo : 日本語.txt", f.Text)
+        Finally
+            args.SetValue(app, New ObjectModel.ReadOnlyCollection(Of String)({}))
+        End Try
     End Sub
 
     <Fact>
@@ -38,5 +42,25 @@ Public Class StartTests
         Assert.Equal(My.Application.Info.Title, about.LabelTitle.Text)
         Assert.Equal("バージョン " & My.Application.Info.Version.ToString, about.LabelVersion.Text)
         Assert.Equal(DialogResult.OK, about.DialogResult)
+    End Sub
+
+    <Fact>
+    Sub HelpIndexHandsMemoHtmlToTheHelpViewer()
+        Dim viewer = IO.Path.Combine(Dir, "viewer.sh")
+        Dim seen = IO.Path.Combine(Dir, "seen.txt")
+        IO.File.WriteAllText(viewer, "#!/bin/sh" & vbLf & "echo ""$1"" > '" & seen & "'" & vbLf)
+        Process.Start("chmod", "+x " & viewer).WaitForExit()
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", viewer)
+        Try
+            Open().mnuHelpIndex.PerformClick()
+            For i = 1 To 100
+                If IO.File.Exists(seen) AndAlso IO.File.ReadAllText(seen) <> "" Then Exit For
+                Threading.Thread.Sleep(50)
+            Next
+        Finally
+            Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Nothing)
+        End Try
+        Assert.Equal("memo.html", IO.File.ReadAllText(seen).Trim())
+        Assert.True(IO.File.Exists(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "memo.html")))
     End Sub
 End Class

@@ -7,6 +7,7 @@ Module Program
     End Sub
 
     Function Main(args As String()) As Integer
+        If IO.Directory.Exists(FormTest.Folders) Then IO.Directory.Delete(FormTest.Folders, True)
         Dim code = Xunit.Runner.InProc.SystemConsole.ConsoleRunner.Run(args).GetAwaiter().GetResult()
         Console.Out.Flush()
         _exit(code)

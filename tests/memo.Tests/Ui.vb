@@ -86,7 +86,10 @@ Public MustInherit Class FormTest
 
     Protected Shared ReadOnly SJIS As Text.Encoding = Text.Encoding.GetEncoding("shift-jis")
     Protected ReadOnly Dat As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "memo.dat")
-    Protected ReadOnly Dir As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "memo-tests", Guid.NewGuid().ToString("N"))).FullName
+    ' The folders of the run's tests, emptied when a run starts. A test's folder stays until then:
+    ' Mono's file dialog opens in the folder it last showed and fails on one that is gone.
+    Friend Shared ReadOnly Folders As String = IO.Path.Combine(IO.Path.GetTempPath(), "memo-tests")
+    Protected ReadOnly Dir As String = IO.Directory.CreateDirectory(IO.Path.Combine(Folders, Guid.NewGuid().ToString("N"))).FullName
     Private ReadOnly saved As Byte()
 
     Sub New()
@@ -109,6 +112,5 @@ Public MustInherit Class FormTest
         Next
         Settle()
         If saved Is Nothing Then IO.File.Delete(Dat) Else IO.File.WriteAllBytes(Dat, saved)
-        IO.Directory.Delete(Dir, True)
     End Sub
 End Class

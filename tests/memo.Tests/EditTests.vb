@@ -54,6 +54,12 @@ Public Class EditTests
         Dim find = Application.OpenForms.OfType(Of memo.FindDialog).Single()
         Assert.False(f.mnuEditFind.Enabled)
         Assert.False(f.tbEditFind.Enabled)
+        f.TextBox1.Select(1, 2)
+        find.FindNext_Button.PerformClick()
+        find.FindPrev_Button.PerformClick()
+        Assert.Equal(1, f.TextBox1.SelectionStart)
+        Assert.Equal(2, f.TextBox1.SelectionLength)
+
         find.TextBox1.Text = "xyz"
         f.TextBox1.Select(0, 0)
         find.FindNext_Button.PerformClick()
@@ -69,19 +75,6 @@ Public Class EditTests
         Assert.True(f.tbEditFind.Enabled)
         Click(f.tbEditFind)
         Assert.Equal("xyz", Application.OpenForms.OfType(Of memo.FindDialog).Single().TextBox1.Text)
-    End Sub
-
-    <Fact>
-    Sub FindButtonsDoNothingWithAnEmptyWord()
-        Dim f = Open()
-        f.TextBox1.Text = "abc xyz"
-        f.TextBox1.Select(1, 2)
-        f.mnuEditFind.PerformClick()
-        Dim find = Application.OpenForms.OfType(Of memo.FindDialog).Single()
-        find.FindNext_Button.PerformClick()
-        find.FindPrev_Button.PerformClick()
-        Assert.Equal(1, f.TextBox1.SelectionStart)
-        Assert.Equal(2, f.TextBox1.SelectionLength)
     End Sub
 
     <Fact>

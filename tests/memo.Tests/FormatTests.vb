@@ -55,7 +55,7 @@ Public Class FormatTests
         f.mnuFileSave.PerformClick()
         Assert.Equal(SJIS.GetBytes("文字コード"), IO.File.ReadAllBytes(path))
         Answer(Pick(path))
-        f.mnuFileOpen.PerformClick()
+        Click(f.tbFileOpen)
         Assert.Equal("文字コード", f.TextBox1.Text)
     End Sub
 End Class

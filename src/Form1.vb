@@ -556,8 +556,11 @@ Public Class Form1
     ' 印刷:プレビュー
     Private Sub PrintPreview()
         Try
+            Dim controller As PrintController = PrintDocument1.PrintController
             PrintPreviewDialog1.Document = PrintDocument1
             PrintPreviewDialog1.ShowDialog()
+            ' Mono's preview dialog leaves its preview controller on the document, so Print would preview again.
+            PrintDocument1.PrintController = controller
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try

@@ -26,11 +26,13 @@ Public Class PrintTests
         Answer(Pick(path), Sub(d)
                                d.Controls.Find("textbox_bottom", True)(0).Text = "110"
                                Accept(d)
-                           End Sub)
+                           End Sub, Press(DialogResult.Cancel))
         f.mnuFileOpen.PerformClick()
         f.mnuFilePageSetup.PerformClick()
         Assert.Same(f.PrintDocument1, f.PageSetupDialog1.Document)
         Assert.Equal(433, f.PrintDocument1.DefaultPageSettings.Margins.Bottom)
+        ' A print preview first: printing afterwards still sends every page to the printer.
+        f.mnuFilePreview.PerformClick()
         For Each item In {f.mnuFilePrint, CType(f.tbFilePrint, ToolStripItem)}
             Dim before = If(IO.Directory.Exists(pdfs), IO.Directory.GetFiles(pdfs), {})
             Answer(AddressOf Accept)
@@ -42,7 +44,8 @@ Public Class PrintTests
                 If pdf IsNot Nothing AndAlso IO.File.ReadAllText(pdf).TrimEnd().EndsWith("%%EOF") Then Exit For
                 Threading.Thread.Sleep(100)
             Next
-            Dim pages = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+            ' The PDF's font draws "ff" (as in the folder's random name) as a ligature that pdftotext gives as \001.
+            Dim pages = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd().Replace(ChrW(1), "ff")
             Dim footers = Regex.Matches(pages, "PAGE: (\d+)").Cast(Of Match).Select(Function(m) CInt(m.Groups(1).Value)).ToList()
             Assert.True(footers.Count > 1)
             Assert.Equal(Enumerable.Range(1, footers.Count), footers)

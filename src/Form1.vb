@@ -559,7 +559,8 @@ Public Class Form1
             Dim controller As PrintController = PrintDocument1.PrintController
             PrintPreviewDialog1.Document = PrintDocument1
             PrintPreviewDialog1.ShowDialog()
-            ' Mono's preview dialog leaves its preview controller on the document, so Print would preview again.
+            ' Mono's preview dialog leaves its preview controller on the document, so Print would
+            ' preview again.
             PrintDocument1.PrintController = controller
         Catch ex As Exception
             MessageBox.Show(ex.Message)

@@ -77,6 +77,7 @@ Public Class Form1
         Catch ex As Exception
             MessageBox.Show("DATAファイルが作成できません。", "注意", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Me.Close()
+            Return
         End Try
 
         ' datファイルからフォント情報読み込み
@@ -118,7 +119,9 @@ Public Class Form1
             mnuOptionEncodeSJIS.Checked = True
             mnuOptionEncodeUnicode.Checked = False
         End If
-        If dat(4) = "Unicode" Then
+        If dat(4) = "utf-8" Or dat(4) = "Unicode" Then
+            ' "Unicode", written by earlier versions, names UTF-16 in Encoding.GetEncoding.
+            dat(4) = "utf-8"
             mnuOptionEncodeSJIS.Checked = False
             mnuOptionEncodeUnicode.Checked = True
         End If
@@ -388,7 +391,7 @@ Public Class Form1
     ' 書式メニュー/文字コード:Unicode(utf-8)
     Private Sub OptionEncodeUnicode()
         ' 文字コードの設定
-        dat(4) = "Unicode"
+        dat(4) = "utf-8"
         mnuOptionEncodeSJIS.Checked = False
         mnuOptionEncodeUnicode.Checked = True
         ' 文字コードをファイルに保存
@@ -419,6 +422,7 @@ Public Class Form1
         Me.textIsDirty = False
         Me.Text = title & " : " & newFileName
         FileName = newFileName
+        currentFileName = newFileName
     End Sub
 
     ' 文書を開く
@@ -599,7 +603,7 @@ Public Class Form1
           CType(e.MarginBounds.Left, Single), _
           CType(e.MarginBounds.Top, Single))
         ' Draw the line below the header
-        e.Graphics.DrawLine(New Pen(Color.Black, 1), lineStart, lineEnd)
+        e.Graphics.DrawLine(Pens.Black, lineStart, lineEnd)
 
         ' Calculate the Layout
         Dim footerText As String = "PAGE: " & currentPageNumber.ToString
@@ -616,7 +620,7 @@ Public Class Form1
         lineEnd.X = e.MarginBounds.Right
         lineEnd.Y = footerTop
         ' Draw the line above the footer
-        e.Graphics.DrawLine(New Pen(Color.Black, 1), lineStart, lineEnd)
+        e.Graphics.DrawLine(Pens.Black, lineStart, lineEnd)
 
         ' Text that remains to be printed
         Dim printString As String = TextBox1.Text.Substring(charsToPrint)
@@ -842,6 +846,14 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragDrop
+        If Me.textIsDirty = True Then
+            Dim result As System.Windows.Forms.DialogResult = _
+            MessageBox.Show("編集中の文書を保存せずに閉じますか?", "memo", _
+            MessageBoxButtons.YesNo)
+            If result <> DialogResult.Yes Then
+                Return
+            End If
+        End If
         Dim files() As String = CType(e.Data.GetData(DataFormats.FileDrop), String())
         ' Only the first of several dropped files is opened.
         Dim cmdPath As String = files(0)

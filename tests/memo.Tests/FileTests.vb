@@ -79,6 +79,11 @@ Public Class FileTests
         Dim files As New DragEventArgs(New DataObject(DataFormats.FileDrop, {first, SjisFile("second.txt", "二番")}), 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
         Raise(f, "OnDragEnter", files)
         Assert.Equal(DragDropEffects.All, files.Effect)
+        f.TextBox1.Text = "未保存"
+        Answer(Press(DialogResult.No))
+        Raise(f, "OnDragDrop", files)
+        Assert.Equal("未保存", f.TextBox1.Text)
+        Answer(Press(DialogResult.Yes))
         Raise(f, "OnDragDrop", files)
         Assert.Equal("一番", f.TextBox1.Text)
         Assert.Equal("memo : first.txt", f.Text)

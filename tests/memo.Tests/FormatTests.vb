@@ -40,11 +40,13 @@ Public Class FormatTests
         f.mnuOptionEncodeUnicode.PerformClick()
         Assert.True(f.mnuOptionEncodeUnicode.Checked)
         Assert.False(f.mnuOptionEncodeSJIS.Checked)
-        Assert.Equal("Unicode", IO.File.ReadAllLines(Dat)(4))
-        f.TextBox1.Text = "文字コード"
+        Assert.Equal("utf-8", IO.File.ReadAllLines(Dat)(4))
+        f.TextBox1.Text = "文字"
         Answer(Pick(path), Pick(path))
         f.mnuFileSaveAs.PerformClick()
-        Assert.Equal(Text.Encoding.Unicode.GetPreamble().Concat(Text.Encoding.Unicode.GetBytes("文字コード")), IO.File.ReadAllBytes(path))
+        Assert.Equal(Text.Encoding.UTF8.GetPreamble().Concat(Text.Encoding.UTF8.GetBytes("文字")), IO.File.ReadAllBytes(path))
+        ' A UTF-8 file without a byte order mark, as File.WriteAllText writes it, reads the same.
+        IO.File.WriteAllText(path, "文字コード")
         f.mnuFileOpen.PerformClick()
         Assert.Equal("文字コード", f.TextBox1.Text)
 

@@ -5,7 +5,7 @@ Public Class StartTests
 
     <Fact>
     Sub StartShowsFontAndEncodingFromMemoDat()
-        IO.File.WriteAllLines(Dat, {"DejaVu Serif", "14", "True", "True", "Unicode"})
+        IO.File.WriteAllLines(Dat, {"DejaVu Serif", "14", "True", "True", "utf-8"})
         Dim f = Open()
         Assert.Equal("DejaVu Serif", f.TextBox1.Font.Name)
         Assert.Equal(14.0F, f.TextBox1.Font.Size)
@@ -13,6 +13,38 @@ Public Class StartTests
         Assert.True(f.mnuOptionEncodeUnicode.Checked)
         Assert.False(f.mnuOptionEncodeSJIS.Checked)
         Assert.Equal("memo : 新規文書", f.Text)
+        ' "Unicode", as earlier versions wrote it, is taken as the menu's UTF-8.
+        f.Close()
+        IO.File.WriteAllLines(Dat, {"DejaVu Serif", "14", "True", "True", "Unicode"})
+        f = Open()
+        Assert.True(f.mnuOptionEncodeUnicode.Checked)
+        Assert.Equal("utf-8", f.dat(4))
+    End Sub
+
+    <Fact>
+    Sub StartWarnsAndClosesWhenMemoDatCannotBeCreated()
+        ' A folder in memo.dat's place, which FileStream cannot open as a file.
+        IO.Directory.CreateDirectory(Dat)
+        Try
+            Dim caption = ""
+            Watch()
+            Answer(Sub(d)
+                       caption = d.Text
+                       d.DialogResult = DialogResult.OK
+                   End Sub)
+            ' Mono hands an exception thrown in Form1_Load to Application.ThreadException.
+            Dim thrown As Exception = Nothing
+            Dim record As Threading.ThreadExceptionEventHandler = Sub(s, e) thrown = e.Exception
+            AddHandler Application.ThreadException, record
+            Dim f = memo.My.MyProject.Forms.Form1
+            f.Show()
+            RemoveHandler Application.ThreadException, record
+            Assert.Equal("注意", caption)
+            Assert.Null(thrown)
+            Assert.True(f.IsDisposed)
+        Finally
+            IO.Directory.Delete(Dat)
+        End Try
     End Sub
 
     <Fact>

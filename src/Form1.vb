@@ -119,7 +119,7 @@ Public Class Form1
             mnuOptionEncodeSJIS.Checked = True
             mnuOptionEncodeUnicode.Checked = False
         End If
-        If dat(4) = "utf-8" Or dat(4) = "Unicode" Then
+        If dat(4) = "utf-8" OrElse dat(4) = "Unicode" Then
             ' "Unicode", written by earlier versions, names UTF-16 in Encoding.GetEncoding.
             dat(4) = "utf-8"
             mnuOptionEncodeSJIS.Checked = False

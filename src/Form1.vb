@@ -593,15 +593,15 @@ Public Class Form1
         Dim headerSizeF As SizeF = e.Graphics.MeasureString(header, headerFont)
         ' The header text is the full path in currentFileName, measured with headerFont so the
         ' rule sits just below it.
-        Dim lineStart As PointF = New PointF(CType(e.MarginBounds.Left, Single), _
-          CType(e.MarginBounds.Top + headerSizeF.Height, Single))
-        Dim lineEnd As PointF = New PointF(CType(e.MarginBounds.Right, Single), _
-          CType(e.MarginBounds.Top + headerSizeF.Height, Single))
+        Dim lineStart As PointF = New PointF(e.MarginBounds.Left, _
+          e.MarginBounds.Top + headerSizeF.Height)
+        Dim lineEnd As PointF = New PointF(e.MarginBounds.Right, _
+          e.MarginBounds.Top + headerSizeF.Height)
 
         ' Draw header
         e.Graphics.DrawString(header, Me.headerFont, Brushes.Black, _
-          CType(e.MarginBounds.Left, Single), _
-          CType(e.MarginBounds.Top, Single))
+          e.MarginBounds.Left, _
+          e.MarginBounds.Top)
         ' Draw the line below the header
         e.Graphics.DrawLine(Pens.Black, lineStart, lineEnd)
 
@@ -614,7 +614,7 @@ Public Class Form1
 
         ' Draw footer
         e.Graphics.DrawString(footerText, Me.headerFont, Brushes.Black, _
-          CType(e.MarginBounds.Left, Single), footerTop)
+          e.MarginBounds.Left, footerTop)
         lineStart.X = e.MarginBounds.Left
         lineStart.Y = footerTop
         lineEnd.X = e.MarginBounds.Right
@@ -646,7 +646,7 @@ Public Class Form1
 
         ' Determine if we need to print more pages
         Dim sizeF As SizeF = _
-          New SizeF(CType(e.MarginBounds.Width, Single), _
+          New SizeF(e.MarginBounds.Width, _
           bodyHeight)
 
         ' charsInCode: number of characters that fit in the body area

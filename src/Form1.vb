@@ -586,7 +586,7 @@ Public Class Form1
     ' PrintDocument1_PrintPage
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
         ' Characters already printed
-        Static charsToPrint As Integer
+        Static charsPrinted As Integer
 
         ' Local variables
         Dim header As String = currentFileName
@@ -623,7 +623,7 @@ Public Class Form1
         e.Graphics.DrawLine(Pens.Black, lineStart, lineEnd)
 
         ' Text that remains to be printed
-        Dim printString As String = TextBox1.Text.Substring(charsToPrint)
+        Dim printString As String = TextBox1.Text.Substring(charsPrinted)
         ' Calculate the size of the body area.
         Dim bodyFontHeight As Single = TextBox1.Font.GetHeight(e.Graphics)
         ' The body loses the header and footer heights plus one body line of gap under the header
@@ -649,27 +649,27 @@ Public Class Form1
           New SizeF(e.MarginBounds.Width, _
           bodyHeight)
 
-        ' charsInCode: number of characters that fit in the body area
+        ' charsFitted: number of characters that fit in the body area
         ' linesFilled: number of lines that fit in the body area
-        Dim charsInCode As Integer
+        Dim charsFitted As Integer
         Dim linesFilled As Integer
         ' Measured with the same text, font, area and format as the DrawString call, so
-        ' charsInCode matches what was actually drawn on this page.
+        ' charsFitted matches what was actually drawn on this page.
         e.Graphics.MeasureString(printString, TextBox1.Font, sizeF, format, _
-          charsInCode, linesFilled)
+          charsFitted, linesFilled)
 
-        ' charsToPrint is Static, so it keeps its value between PrintPage calls of one job and
+        ' charsPrinted is Static, so it keeps its value between PrintPage calls of one job and
         ' between jobs. It is the offset in TextBox1.Text where the next page starts.
-        charsToPrint = charsToPrint + charsInCode
+        charsPrinted = charsPrinted + charsFitted
 
-        If charsToPrint < TextBox1.Text.Length Then
+        If charsPrinted < TextBox1.Text.Length Then
             e.HasMorePages = True
             Me.currentPageNumber = Me.currentPageNumber + 1
         Else
             e.HasMorePages = False
             ' Resetting here on the last page lets the next preview or print start again from the
             ' first character and page 1.
-            charsToPrint = 0
+            charsPrinted = 0
             Me.currentPageNumber = 1
         End If
     End Sub

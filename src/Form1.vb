@@ -856,20 +856,20 @@ Public Class Form1
         End If
         Dim files() As String = CType(e.Data.GetData(DataFormats.FileDrop), String())
         ' Only the first of several dropped files is opened.
-        Dim cmdPath As String = files(0)
+        Dim filePath As String = files(0)
 
-        Using sr As New StreamReader(cmdPath, System.Text.Encoding.GetEncoding(dat(4)))
+        Using sr As New StreamReader(filePath, System.Text.Encoding.GetEncoding(dat(4)))
             TextBox1.Text = sr.ReadToEnd()
             ' Cleared after loading for the same reason as in FileOpen. The title set below also
             ' drops the "*" added by TextChanged.
             Me.textIsDirty = False
-            Me.currentFileName = cmdPath
-            Me.Text = title & " : " & My.Computer.FileSystem.GetFileInfo(cmdPath).Name
-            FileName = My.Computer.FileSystem.GetFileInfo(cmdPath).Name
+            Me.currentFileName = filePath
+            Me.Text = title & " : " & My.Computer.FileSystem.GetFileInfo(filePath).Name
+            FileName = My.Computer.FileSystem.GetFileInfo(filePath).Name
             OpenFileDialog1.FileName = FileName
-            OpenFileDialog1.InitialDirectory = My.Computer.FileSystem.GetFileInfo(cmdPath).DirectoryName
+            OpenFileDialog1.InitialDirectory = My.Computer.FileSystem.GetFileInfo(filePath).DirectoryName
             SaveFileDialog1.FileName = FileName
-            SaveFileDialog1.InitialDirectory = My.Computer.FileSystem.GetFileInfo(cmdPath).DirectoryName
+            SaveFileDialog1.InitialDirectory = My.Computer.FileSystem.GetFileInfo(filePath).DirectoryName
         End Using
     End Sub
 

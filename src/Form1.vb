@@ -89,7 +89,6 @@ Public Class Form1
                 ' 1行読み込む
                 Dim line As String = sr.ReadLine()
                 If line IsNot Nothing Then
-                    dat(i) = ""
                     dat(i) = line
                     i = i + 1
                 End If
